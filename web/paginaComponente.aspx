@@ -1,0 +1,2 @@
+<%@ Page Language="C#" Inherits="samm_componentes.paginaComponente" %>
+<form runat="server"></form>
