@@ -39,4 +39,10 @@ Public Class Pruebas
         f_str_enviar(l_str_ruta & l_obj(0), "com$uni_unificar$ddlDestino=" & l_obj(1) & "&com$uni_unificar$btnUnificar=")
         Assert.Equal({0L, l_obj_equipo(1)}, f_obj_consultar("SELECT count(*), (SELECT id_equipo FROM equ_campana_equipo WHERE id = @p1) FROM " & p_str_tabla & " WHERE id = @p0", l_obj(0), l_obj_fila(0)))
     End Sub
+
+    <Fact>
+    Public Sub FechaAvanzada_DevuelveLaFechaEnviada()
+        Assert.Contains(">24/12/2026 18:30<", f_str_enviar("ejemploFecha.aspx", "fecha$initxtFecha=24/12/2026&fecha$initxtHora=18:30"))
+        Assert.Contains(">01/01/0001 00:00<", f_str_enviar("ejemploFecha.aspx", "fecha$initxtFecha=&fecha$initxtHora="))
+    End Sub
 End Class

@@ -23,24 +23,26 @@ Public Class fechaAvanzada
     Public Overridable Property a_str_prefijo() As String
         Get
             Dim l_str_retorno As String = ""
-
+            l_str_retorno = ViewState("a_str_prefijo")
             Return l_str_retorno
         End Get
         Set(ByVal value As String)
-
+            ViewState("a_str_prefijo") = value
+            txtFecha.ID = value & "txtFecha"
+            txtHora.ID = value & "txtHora"
         End Set
     End Property
     Public Overridable ReadOnly Property ClientIDFecha As String
         Get
             Dim l_str_id As String = ""
-
+            l_str_id = txtFecha.ClientID
             Return l_str_id
         End Get
     End Property
     Public Overridable ReadOnly Property ClientIDHora As String
         Get
             Dim l_str_id As String = ""
-
+            l_str_id = txtHora.ClientID
             Return l_str_id
         End Get
     End Property
@@ -50,6 +52,7 @@ Public Class fechaAvanzada
     ''' </summary>
     Protected Overridable Function f_dat_retornarFecha() As Date
         Dim l_dat_fecha As Date = Nothing
+        Date.TryParseExact(txtFecha.Text & " " & txtHora.Text, "dd/MM/yyyy HH:mm", Nothing, 0, l_dat_fecha)
         Return l_dat_fecha
     End Function
 
@@ -58,17 +61,18 @@ Public Class fechaAvanzada
     ''' </summary>
     ''' <param name="p_dat_fecha"></param>
     Protected Overridable Sub s_establecerFecha(ByVal p_dat_fecha As Date)
-
+        txtFecha.Text = p_dat_fecha.ToString("dd/MM/yyyy")
+        txtHora.Text = p_dat_fecha.ToString("HH:mm")
     End Sub
 
     Public Overridable Property onTxtHoraChange() As String
         Get
             Dim l_str_retorno As String = ""
-
+            l_str_retorno = txtHora.Attributes("onchange")
             Return l_str_retorno
         End Get
         Set(ByVal value As String)
-
+            txtHora.Attributes("onchange") = value
         End Set
     End Property
 
