@@ -45,4 +45,12 @@ Public Class Pruebas
         Assert.Contains(">24/12/2026 18:30<", f_str_enviar("ejemploFecha.aspx", "fecha$initxtFecha=24/12/2026&fecha$initxtHora=18:30"))
         Assert.Contains(">01/01/0001 00:00<", f_str_enviar("ejemploFecha.aspx", "fecha$initxtFecha=&fecha$initxtHora="))
     End Sub
+
+    <Fact>
+    Public Sub Firma_RegistraLaFirmaDelUsuario()
+        Dim l_cnt As New StringContent(IO.File.ReadAllText("../../../firma.xml"), Nothing, "text/xml")
+        l_cnt.Headers.Add("SOAPAction", """http://samm.com/f_str_firmarObjeto""")
+        Assert.Contains("<f_str_firmarObjetoResult />", a_cli.PostAsync("firma.asmx", l_cnt).Result.Content.ReadAsStringAsync().Result)
+        Assert.Equal({"equ_equipo", 5, 7, New Byte() {1, 2, 3}}, f_obj_consultar("SELECT tabla, id_objeto, id_usuario, adjuntos FROM fir_firma ORDER BY id DESC"))
+    End Sub
 End Class
