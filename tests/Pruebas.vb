@@ -53,4 +53,10 @@ Public Class Pruebas
         Assert.Contains("<f_str_firmarObjetoResult />", a_cli.PostAsync("firma.asmx", l_cnt).Result.Content.ReadAsStringAsync().Result)
         Assert.Equal({"equ_equipo", 5, 7, New Byte() {1, 2, 3}}, f_obj_consultar("SELECT tabla, id_objeto, id_usuario, adjuntos FROM fir_firma ORDER BY id DESC"))
     End Sub
+
+    <Fact>
+    Public Sub CampoAyuda_DevuelveLosTextos()
+        Assert.Equal({"Ser proveedor ", "Ser servicio ", "Ser transportador ", "Usuario ", "Puede ingresar al sistema ", "Tiene fact. corriente ", "Página Web "},
+            GetType(Resources.res_campoAyuda).GetProperties().Select(Function(p_pro) p_pro.GetValue(Nothing)))
+    End Sub
 End Class
