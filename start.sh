@@ -4,6 +4,7 @@ cd "$(dirname "$0")"
 dotnet build -o web/bin 001_sammcomponentes/src
 pg_ctlcluster 15 main start || true
 su postgres -c "psql -c \"CREATE ROLE samm LOGIN PASSWORD 'samm'\"; createdb -O samm samm" && PGPASSWORD=samm psql -qh 127.0.0.1 -U samm -f schema.sql || true
+pkill -f fastcgi-mono && sleep 2 || true
 fastcgi-mono-server4 /applications=/:$PWD/web /socket=tcp:127.0.0.1:9000 &>/tmp/fastcgi.log &
 echo "pid /tmp/nginx.pid; events {} http { server { listen $(grep -o '127.0.0.1:[0-9]*' web/Web.config); root $PWD/web;
 location / { include /etc/nginx/fastcgi_params; fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
