@@ -1,7 +1,7 @@
 #!/bin/bash
 set -e
 cd "$(dirname "$0")"
-dotnet build -o web/bin 001_sammcomponentes/src
+dotnet build -o web/bin samm_componentes
 pg_ctlcluster 15 main start || true
 su postgres -c "psql -c \"CREATE ROLE samm LOGIN PASSWORD 'samm'\"; createdb -O samm samm" && PGPASSWORD=samm psql -qh 127.0.0.1 -U samm -f schema.sql || true
 pkill -f fastcgi-mono && sleep 2 || true
