@@ -22,9 +22,7 @@ Public Class fechaAvanzada
 
     Public Overridable Property a_str_prefijo() As String
         Get
-            Dim l_str_retorno As String = ""
-            l_str_retorno = ViewState("a_str_prefijo")
-            Return l_str_retorno
+            Return ViewState("a_str_prefijo")
         End Get
         Set(ByVal value As String)
             ViewState("a_str_prefijo") = value
@@ -34,16 +32,12 @@ Public Class fechaAvanzada
     End Property
     Public Overridable ReadOnly Property ClientIDFecha As String
         Get
-            Dim l_str_id As String = ""
-            l_str_id = txtFecha.ClientID
-            Return l_str_id
+            Return txtFecha.ClientID
         End Get
     End Property
     Public Overridable ReadOnly Property ClientIDHora As String
         Get
-            Dim l_str_id As String = ""
-            l_str_id = txtHora.ClientID
-            Return l_str_id
+            Return txtHora.ClientID
         End Get
     End Property
 
@@ -67,9 +61,7 @@ Public Class fechaAvanzada
 
     Public Overridable Property onTxtHoraChange() As String
         Get
-            Dim l_str_retorno As String = ""
-            l_str_retorno = txtHora.Attributes("onchange")
-            Return l_str_retorno
+            Return txtHora.Attributes("onchange")
         End Get
         Set(ByVal value As String)
             txtHora.Attributes("onchange") = value

@@ -18,10 +18,8 @@ Public Class firma
                                        ByVal p_str_tabla As String, _
                                        ByVal p_int_idObjeto As Integer, _
                                        ByVal p_int_usuario As String) As String
-        Dim l_str_error As String = ""
         t_obj_firmas = FabricaFirmas.f_obj_obtenerFirma("01", CInt(p_int_usuario))
-        l_str_error = t_obj_firmas.f_str_firmarObjeto(p_int_idObjeto, p_str_tabla, "", p_by_adjuntos, False, "", "")
-        Return l_str_error
+        Return t_obj_firmas.f_str_firmarObjeto(p_int_idObjeto, p_str_tabla, "", p_by_adjuntos, False, "", "")
     End Function
 
 End Class
