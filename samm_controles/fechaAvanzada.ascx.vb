@@ -46,7 +46,7 @@ Public Class fechaAvanzada
     ''' </summary>
     Protected Overridable Function f_dat_retornarFecha() As Date
         Dim l_dat_fecha As Date = Nothing
-        Date.TryParseExact(txtFecha.Text & " " & txtHora.Text, "dd/MM/yyyy HH:mm", Nothing, 0, l_dat_fecha)
+        Date.TryParseExact(txtFecha.Text & " " & txtHora.Text, "dd/MM/yyyy HH:mm", Nothing, Globalization.DateTimeStyles.None, l_dat_fecha)
         Return l_dat_fecha
     End Function
 
